@@ -54,9 +54,13 @@ Public Class Form1Tests
         Assert.False(frm.MenuItem4.Enabled)
     End Sub
 
-    <Fact>
-    Public Sub PauseFreezesAndContinueSkipsPausedTime()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub PauseFreezesAndContinueSkipsPausedTime(ByVal countDown As Boolean)
         Dim frm As Form1 = Started()
+        If countDown Then frm.MenuItem4.PerformClick()
+        frm.txtSeconds.Text = "10"
         Click(frm.btnStart)
         Pump(300)
         Click(frm.btnStart)
@@ -67,22 +71,10 @@ Public Class Form1Tests
         Click(frm.btnStart)
         Assert.Equal("Pause", frm.btnStart.Text)
         Pump(200)
-        Assert.InRange(Shown(frm) - paused, TimeSpan.FromMilliseconds(150), TimeSpan.FromMilliseconds(550))
-    End Sub
-
-    <Fact>
-    Public Sub CountDownContinueKeepsRemainingTime()
-        Dim frm As Form1 = Started()
-        frm.MenuItem4.PerformClick()
-        frm.txtSeconds.Text = "10"
-        Click(frm.btnStart)
-        Pump(300)
-        Click(frm.btnStart)
-        Dim paused As TimeSpan = Shown(frm)
-        Pump(600)
-        Click(frm.btnStart)
-        Pump(200)
-        Assert.InRange(paused - Shown(frm), TimeSpan.FromMilliseconds(150), TimeSpan.FromMilliseconds(550))
+        ' Counted from the pause on, up or down, without the 600 ms paused.
+        Dim counted As TimeSpan = Shown(frm) - paused
+        If countDown Then counted = counted.Negate()
+        Assert.InRange(counted, TimeSpan.FromMilliseconds(150), TimeSpan.FromMilliseconds(550))
     End Sub
 
     <Fact>
