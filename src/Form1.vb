@@ -209,8 +209,11 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        Call SaveSetting("Chrono.Net", "App", "Top", Me.Top.ToString())
-        Call SaveSetting("Chrono.Net", "App", "Left", Me.Left.ToString())
+        ' A minimized window stands off-screen, so its place in the normal state is saved.
+        Dim rcWindow As Rectangle = Me.Bounds
+        If WindowState = FormWindowState.Minimized Then rcWindow = Me.RestoreBounds
+        Call SaveSetting("Chrono.Net", "App", "Top", rcWindow.Top.ToString())
+        Call SaveSetting("Chrono.Net", "App", "Left", rcWindow.Left.ToString())
         ' The menu marks mirror bTransparent and bOnTop through DisplayTransparent and
         ' DisplayOnTop.
         Call SaveSetting("Chrono.Net", "App", "Transparent", CStr(Me.mnuTransparent.Checked))
