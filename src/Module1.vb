@@ -4,10 +4,8 @@ Module Module1
     Public sVersion As String = "3.03"
 
     Public Sub CheckControl(ByVal ctl As TextBox, ByVal iMaxLen As Integer)
-        Dim Txt As String
         Dim iPosition As Integer
         With ctl
-            Txt = ctl.Text
             iPosition = .SelectionStart
             ' Pads with leading zeros and keeps the last iMaxLen characters, so "7" becomes "07"
             ' and "123" becomes "23".
