@@ -179,18 +179,18 @@ Public Class Form1
         dblOpacity = 1.0
         Me.Text = "Chrono.Net " & sVersion
 
-        Dim Left, Top As String
-        Left = GetSetting("Chrono.Net", "App", "Left", "")
-        Top = GetSetting("Chrono.Net", "App", "Top", "")
+        Dim sSavedLeft, sSavedTop As String
+        sSavedLeft = GetSetting("Chrono.Net", "App", "Left", "")
+        sSavedTop = GetSetting("Chrono.Net", "App", "Top", "")
         ' No saved Left means nothing has been saved yet, so the window is centered on the primary
         ' working area.
-        If Left = "" Then
+        If sSavedLeft = "" Then
 
             Me.Left = CInt(Screen.PrimaryScreen.WorkingArea.Width / 2 - Me.Width / 2)
             Me.Top = CInt(Screen.PrimaryScreen.WorkingArea.Height / 2 - Me.Height / 2)
         Else
-            Me.Left = CInt(Left)
-            Me.Top = CInt(Top)
+            Me.Left = CInt(sSavedLeft)
+            Me.Top = CInt(sSavedTop)
             If mnuOnTop.Checked = True Then
                 Me.TopMost = True
             Else
