@@ -50,21 +50,21 @@ Public Class Form1
             btnStart.Text = "Pause"
 
         ElseIf btnStart.Text = "Pause" Then
-            ' While paused, x keeps the span from the last tick.
+            ' While paused, tsCount keeps the span from the last tick.
             Timer1.Stop()
             btnStart.Text = "Continue"
             PictureBox1.Visible = False
 
         ElseIf btnStart.Text = "Continue" Then
 
-            ' StartTime is rebuilt from x so the paused interval is not counted. Elapsed time is
-            ' subtracted from now, and remaining time is added to it.
+            ' StartTime is rebuilt from tsCount so the paused interval is not counted. Elapsed time
+            ' is subtracted from now, and remaining time is added to it.
             If Not MenuItem4.Checked Then
 
-                StartTime = New Date(Date.Now.Ticks - x.Ticks)
+                StartTime = New Date(Date.Now.Ticks - tsCount.Ticks)
 
             Else
-                StartTime = New Date(Date.Now.Ticks + x.Ticks)
+                StartTime = New Date(Date.Now.Ticks + tsCount.Ticks)
             End If
 
             Timer1.Start()
@@ -75,23 +75,23 @@ Public Class Form1
 
     ''' <summary>
     ''' Timer1 is a System.Timers.Timer with SynchronizingObject = Me, so this runs on the UI thread
-    ''' every 10 ms and can touch controls directly.
+    ''' every 10 hs and can touch controls directly.
     ''' </summary>
     Private Sub Timer1_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Timer1.Elapsed
         If Not MenuItem4.Checked Then
 
             t = Date.Now
-            x = TimeSpan.FromTicks((t.Ticks - StartTime.Ticks))
+            tsCount = TimeSpan.FromTicks((t.Ticks - StartTime.Ticks))
 
         Else
             t = Date.Now
 
-            x = TimeSpan.FromTicks((StartTime.Ticks - t.Ticks))
+            tsCount = TimeSpan.FromTicks((StartTime.Ticks - t.Ticks))
 
             ' Days are ignored. A negative span keeps these parts at zero with negative
-            ' milliseconds, so anything from just over -1 s to 9 ms ends the countdown, and a late
+            ' milliseconds, so anything from just over -1 s to 9 hs ends the countdown, and a late
             ' tick still catches it.
-            If x.Hours = 0 And x.Minutes = 0 And x.Seconds = 0 And x.Milliseconds < 10 Then
+            If tsCount.Hours = 0 And tsCount.Minutes = 0 And tsCount.Seconds = 0 And tsCount.Milliseconds < 10 Then
                 Me.txtHours.ForeColor = Color.Red
                 Me.txtMinutes.ForeColor = Color.Red
                 Me.txtSeconds.ForeColor = Color.Red
@@ -107,10 +107,10 @@ Public Class Form1
 
         ' Only the 0-23 hour part is shown, so 25 hours displays as "01". Milliseconds are padded
         ' to three digits, so 5 gives "005".
-        Dim h As String = Microsoft.VisualBasic.Right("0" + x.Hours.ToString(), 2)
-        Dim m As String = Microsoft.VisualBasic.Right("0" + x.Minutes.ToString(), 2)
-        Dim s As String = Microsoft.VisualBasic.Right("0" + x.Seconds.ToString(), 2)
-        Dim hs As String = Microsoft.VisualBasic.Right("00" + x.Milliseconds.ToString(), 3)
+        Dim h As String = Microsoft.VisualBasic.Right("0" + tsCount.Hours.ToString(), 2)
+        Dim m As String = Microsoft.VisualBasic.Right("0" + tsCount.Minutes.ToString(), 2)
+        Dim s As String = Microsoft.VisualBasic.Right("0" + tsCount.Seconds.ToString(), 2)
+        Dim hs As String = Microsoft.VisualBasic.Right("00" + tsCount.Milliseconds.ToString(), 3)
         ' While the window is minimized, the time goes to the title bar instead.
         If DisplayOnTitleBar = False Then
             Me.txtHours.Text = h
@@ -219,7 +219,7 @@ Public Class Form1
         Call SaveSetting("Chrono.Net", "App", "Transparent", CStr(Me.mnuTransparent.Checked))
         Call SaveSetting("Chrono.Net", "App", "OnTop", CStr(Me.mnuOnTop.Checked))
 
-        x = Nothing
+        tsCount = Nothing
         t = Nothing
         StartTime = Nothing
         Timer1 = Nothing
@@ -253,7 +253,7 @@ Public Class Form1
     ''' <summary>
     ''' Last computed span; Continue rebuilds StartTime from it.
     ''' </summary>
-    Dim x As TimeSpan
+    Dim tsCount As TimeSpan
     Public Function DisplayTransparent() As Object
         ' Opacity is only applied on Windows 2000 (major version 5) or later. Below that the menu
         ' item is disabled and opacity is left unchanged.
