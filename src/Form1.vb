@@ -75,7 +75,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Timer1 is a System.Timers.Timer with SynchronizingObject = Me, so this runs on the UI thread
-    ''' every 10 hs and can touch controls directly.
+    ''' every 10 ms and can touch controls directly.
     ''' </summary>
     Private Sub Timer1_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Timer1.Elapsed
         If Not MenuItem4.Checked Then
@@ -89,7 +89,7 @@ Public Class Form1
             tsCount = TimeSpan.FromTicks((StartTime.Ticks - t.Ticks))
 
             ' Days are ignored. A negative span keeps these parts at zero with negative
-            ' milliseconds, so anything from just over -1 s to 9 hs ends the countdown, and a late
+            ' milliseconds, so anything from just over -1 s to 9 ms ends the countdown, and a late
             ' tick still catches it.
             If tsCount.Hours = 0 And tsCount.Minutes = 0 And tsCount.Seconds = 0 And tsCount.Milliseconds < 10 Then
                 Me.txtHours.ForeColor = Color.Red
@@ -110,15 +110,15 @@ Public Class Form1
         Dim h As String = Microsoft.VisualBasic.Right("0" + tsCount.Hours.ToString(), 2)
         Dim m As String = Microsoft.VisualBasic.Right("0" + tsCount.Minutes.ToString(), 2)
         Dim s As String = Microsoft.VisualBasic.Right("0" + tsCount.Seconds.ToString(), 2)
-        Dim hs As String = Microsoft.VisualBasic.Right("00" + tsCount.Milliseconds.ToString(), 3)
+        Dim ms As String = Microsoft.VisualBasic.Right("00" + tsCount.Milliseconds.ToString(), 3)
         ' While the window is minimized, the time goes to the title bar instead.
         If DisplayOnTitleBar = False Then
             Me.txtHours.Text = h
             Me.txtMinutes.Text = m
             Me.txtSeconds.Text = s
-            Me.txtMilliSeconds.Text = hs
+            Me.txtMilliSeconds.Text = ms
         Else
-            Me.Text = String.Concat(h, ":", m, ":", s, ":", hs)
+            Me.Text = String.Concat(h, ":", m, ":", s, ":", ms)
 
         End If
 
