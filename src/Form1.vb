@@ -30,18 +30,16 @@ Public Class Form1
                 StartTime = Date.Now
 
                 'Subtract count time from current time
-                StartTime = New Date((StartTime.Ticks - TimeSerial(CInt(txtHours.Text), _
-                         CInt(txtMinutes.Text), CInt(txtSeconds.Text)).Ticks))
+                StartTime = New Date(StartTime.Ticks - TimeSerial(CInt(txtHours.Text), _
+                         CInt(txtMinutes.Text), CInt(txtSeconds.Text)).Ticks)
 
             Else
                 ' Countdown: StartTime is the end moment, which is now plus the entered time
                 ' including milliseconds.
                 StartTime = Date.Now
-                t = StartTime
-                t = t.AddTicks(TimeSerial(CInt(txtHours.Text), CInt(txtMinutes.Text), _
+                StartTime = StartTime.AddTicks(TimeSerial(CInt(txtHours.Text), CInt(txtMinutes.Text), _
                         CInt(txtSeconds.Text)).Ticks)
-                t = t.AddMilliseconds(CInt(txtMilliSeconds.Text))
-                StartTime = t
+                StartTime = StartTime.AddMilliseconds(CInt(txtMilliSeconds.Text))
             End If
 
             Timer1.Enabled = True
@@ -81,12 +79,12 @@ Public Class Form1
         If Not MenuItem4.Checked Then
 
             t = Date.Now
-            tsCount = TimeSpan.FromTicks((t.Ticks - StartTime.Ticks))
+            tsCount = TimeSpan.FromTicks(t.Ticks - StartTime.Ticks)
 
         Else
             t = Date.Now
 
-            tsCount = TimeSpan.FromTicks((StartTime.Ticks - t.Ticks))
+            tsCount = TimeSpan.FromTicks(StartTime.Ticks - t.Ticks)
 
             ' Days are ignored. A negative span keeps these parts at zero with negative
             ' milliseconds, so anything from just over -1 s to 9 ms ends the countdown, and a late
