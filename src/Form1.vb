@@ -252,7 +252,7 @@ Public Class Form1
     ''' Last computed span; Continue rebuilds StartTime from it.
     ''' </summary>
     Dim tsCount As TimeSpan
-    Public Function DisplayTransparent() As Object
+    Public Sub DisplayTransparent()
         ' Opacity is only applied on Windows 2000 (major version 5) or later. Below that the menu
         ' item is disabled and opacity is left unchanged.
         If Environment.OSVersion.Version.Major < 5 Then ' Not Win2K or higher
@@ -272,9 +272,9 @@ Public Class Form1
                 End If
             End If
         End If
-    End Function
+    End Sub
 
-    Public Function DisplayOnTop() As Object
+    Public Sub DisplayOnTop()
 
         If bOnTop = False Then
             Me.TopMost = False
@@ -286,7 +286,7 @@ Public Class Form1
             End If
         End If
 
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Windows Forms needs a single-threaded apartment on the UI thread.
